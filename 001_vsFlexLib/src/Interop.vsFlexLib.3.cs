@@ -350,6 +350,44 @@ namespace vsFlexLib {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(-552)]
         public virtual extern void AboutBox();
+
+        /// <summary>
+        /// The control's events, joined to its connection point through _DvsFlexArrayEvents_Event.
+        /// </summary>
+        public virtual extern event _DvsFlexArrayEvents_AfterDataRefreshEventHandler AfterDataRefresh;
+        public virtual extern event _DvsFlexArrayEvents_AfterEditEventHandler AfterEdit;
+        public virtual extern event _DvsFlexArrayEvents_BeforeDataRefreshEventHandler BeforeDataRefresh;
+        public virtual extern event _DvsFlexArrayEvents_BeforeEditEventHandler BeforeEdit;
+        public virtual extern event _DvsFlexArrayEvents_BeforePageBreakEventHandler BeforePageBreak;
+        public virtual extern event _DvsFlexArrayEvents_ClickEventHandler Click;
+        public virtual extern event _DvsFlexArrayEvents_CollapsedEventHandler Collapsed;
+        public virtual extern event _DvsFlexArrayEvents_CompareEventHandler Compare;
+        public virtual extern event _DvsFlexArrayEvents_DblClickEventHandler DblClick;
+        public virtual extern event _DvsFlexArrayEvents_DrawCellEventHandler DrawCell;
+        public virtual extern event _DvsFlexArrayEvents_EnterCellEventHandler EnterCell;
+        public virtual extern event _DvsFlexArrayEvents_ErrorEventHandler Error;
+        public virtual extern event _DvsFlexArrayEvents_GetHeaderRowEventHandler GetHeaderRow;
+        public virtual extern event _DvsFlexArrayEvents_KeyDownEditEventHandler KeyDownEdit;
+        public virtual extern event _DvsFlexArrayEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event _DvsFlexArrayEvents_KeyPressEditEventHandler KeyPressEdit;
+        public virtual extern event _DvsFlexArrayEvents_KeyPressEventHandler KeyPress;
+        public virtual extern event _DvsFlexArrayEvents_KeyUpEditEventHandler KeyUpEdit;
+        public virtual extern event _DvsFlexArrayEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event _DvsFlexArrayEvents_LeaveCellEventHandler LeaveCell;
+        public virtual extern event _DvsFlexArrayEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event _DvsFlexArrayEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event _DvsFlexArrayEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event _DvsFlexArrayEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event _DvsFlexArrayEvents_OLEDragDropEventHandler OLEDragDrop;
+        public virtual extern event _DvsFlexArrayEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event _DvsFlexArrayEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event _DvsFlexArrayEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event _DvsFlexArrayEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event _DvsFlexArrayEvents_RowColChangeEventHandler RowColChange;
+        public virtual extern event _DvsFlexArrayEvents_ScrollEventHandler Scroll;
+        public virtual extern event _DvsFlexArrayEvents_SelChangeEventHandler SelChange;
+        public virtual extern event _DvsFlexArrayEvents_UserResizedEventHandler UserResized;
+        public virtual extern event _DvsFlexArrayEvents_ValidateEventHandler Validate;
     }
     
     /// <summary>
