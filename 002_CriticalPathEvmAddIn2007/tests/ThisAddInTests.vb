@@ -61,6 +61,14 @@ Public Class ThisAddInTests
         Me.loaded = loaded
     End Sub
 
+    Private Shared Function ButtonsOf(ByVal bar As CommandBar) As List(Of CommandBarButton)
+        Dim buttons As New List(Of CommandBarButton)
+        For Each button As CommandBarButton In bar.Controls
+            buttons.Add(button)
+        Next
+        Return buttons
+    End Function
+
     ''' <summary>
     ''' What the licence library writes on stderr while the action runs.
     ''' </summary>
@@ -103,11 +111,7 @@ Public Class ThisAddInTests
     Public Sub StartupLeavesOneVisibleEvmBarHoldingTheButton()
         Dim bar As CommandBar = Assert.Single(loaded.EvmBars())
         Assert.True(bar.Visible)
-        Dim buttons As New List(Of CommandBarButton)
-        For Each button As CommandBarButton In bar.Controls
-            buttons.Add(button)
-        Next
-        Dim evmButton As CommandBarButton = Assert.Single(buttons)
+        Dim evmButton As CommandBarButton = Assert.Single(ButtonsOf(bar))
         Assert.Equal("Critical Path EVM", evmButton.Caption)
         Assert.Equal("Critical Path EVM", evmButton.Tag)
         Assert.Equal(MsoButtonStyle.msoButtonIconAndCaption, evmButton.Style)
@@ -122,10 +126,7 @@ Public Class ThisAddInTests
     <Fact>
     Public Sub AClickWithTheFlagSetRunsTheCheckAgainAndOpensNoDialog()
         Assert.True(loaded.TrialFlag())
-        Dim button As CommandBarButton = Nothing
-        For Each control As CommandBarButton In loaded.Application.CommandBars.Item("EVM").Controls
-            button = control
-        Next
+        Dim button As CommandBarButton = Assert.Single(ButtonsOf(loaded.Application.CommandBars.Item("EVM")))
         Dim result As DialogResult
         Dim written As String = StandardErrorOf(Sub() result = CloseStyleSelection(AddressOf button.Execute, "Cancel"))
         Assert.Equal(DialogResult.None, result)
