@@ -24,7 +24,7 @@ Public NotInheritable Class ThisAddIn
     Friend WithEvents Application As MSProject.Application
 
     Private WithEvents MyButton As Microsoft.Office.Core.CommandBarButton
-    Dim applicationObject As New MSProject.Application()
+    Dim applicationObject As MSProject.Application
     Dim secondButton As Microsoft.Office.Core.CommandBarButton
     ' Set Up (General)
     Dim is30DayComplete As New CheckBox ' has 30 days been completed?
@@ -116,8 +116,11 @@ Public NotInheritable Class ThisAddIn
             If (cms IsNot Nothing) Then
                 ' PasteFace takes the image from the clipboard, so the bitmap must be placed there
                 ' first. This replaces what the user had on the clipboard.
-                Clipboard.SetDataObject(cms.ToBitmap, True)
+                Dim face As Bitmap = cms.ToBitmap
+                Clipboard.SetDataObject(face, True)
                 MyButton.PasteFace()
+                face.Dispose()
+                cms.Dispose()
             End If
 
 
@@ -189,6 +192,7 @@ Public NotInheritable Class ThisAddIn
                     'Dialog was canceled
 
                 End If
+                dlg.Dispose()
             Catch ex As AccessViolationException
                 ' nothing to do
             Catch ex As Exception

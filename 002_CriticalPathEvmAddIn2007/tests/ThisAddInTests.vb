@@ -88,9 +88,10 @@ Public Class ThisAddInTests
 
     ''' <summary>
     ''' Runs the action while a timer clicks the named button on any open Style Selection dialog;
-    ''' returns the DialogResult the click left, or None when no dialog opened.
+    ''' returns the DialogResult the click left, or None when no dialog opened. Each dialog clicked is
+    ''' added to shown when it is given.
     ''' </summary>
-    Private Shared Function CloseStyleSelection(ByVal action As Action, ByVal buttonText As String) As DialogResult
+    Private Shared Function CloseStyleSelection(ByVal action As Action, ByVal buttonText As String, Optional ByVal shown As List(Of Form) = Nothing) As DialogResult
         Dim result As DialogResult = DialogResult.None
         Using timer As New System.Windows.Forms.Timer With {.Interval = 100}
             AddHandler timer.Tick, _
@@ -98,6 +99,7 @@ Public Class ThisAddInTests
                     For Each dialog As Form In System.Windows.Forms.Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Text = "Style Selection").ToList()
                         dialog.Controls.OfType(Of Button)().Single(Function(b) b.Text = buttonText).PerformClick()
                         result = dialog.DialogResult
+                        If shown IsNot Nothing Then shown.Add(dialog)
                         If result = DialogResult.None Then dialog.Close()
                     Next
                 End Sub
@@ -134,11 +136,13 @@ Public Class ThisAddInTests
     End Sub
 
     <Fact>
-    Public Sub BeforeTheCheckHasRunLoadEvmAddInOpensStyleSelectionThatOKAndCancelClose()
+    Public Sub BeforeTheCheckHasRunLoadEvmAddInOpensStyleSelectionThatOKAndCancelCloseAndDispose()
         Dim addIn As New CriticalPathEvmAddIn2007.ThisAddIn()
         Dim load As MethodInfo = GetType(CriticalPathEvmAddIn2007.ThisAddIn).GetMethod("LoadEvmAddIn", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Assert.Equal(DialogResult.OK, CloseStyleSelection(Sub() load.Invoke(addIn, Nothing), "OK"))
-        Assert.Equal(DialogResult.Cancel, CloseStyleSelection(Sub() load.Invoke(addIn, Nothing), "Cancel"))
+        Dim shown As New List(Of Form)
+        Assert.Equal(DialogResult.OK, CloseStyleSelection(Sub() load.Invoke(addIn, Nothing), "OK", shown))
+        Assert.Equal(DialogResult.Cancel, CloseStyleSelection(Sub() load.Invoke(addIn, Nothing), "Cancel", shown))
+        Assert.All(shown, Sub(dialog) Assert.True(dialog.IsDisposed))
     End Sub
 
     <Fact>
