@@ -109,18 +109,18 @@ Public NotInheritable Class ThisAddIn
             ' The method used to create this and bind the object into the arguments is not well documented on the internet
             ' http://msdn.microsoft.com/en-us/library/aa219583(office.11).aspx
 
-            Dim cms As Icon = Me.GetButtonImageIcon()
+            Dim buttonIcon As Icon = Me.GetButtonImageIcon()
 
 
             ' If the icon could not be loaded, the button shows only its caption.
-            If (cms IsNot Nothing) Then
+            If (buttonIcon IsNot Nothing) Then
                 ' PasteFace takes the image from the clipboard, so the bitmap must be placed there
                 ' first. This replaces what the user had on the clipboard.
-                Dim face As Bitmap = cms.ToBitmap
+                Dim face As Bitmap = buttonIcon.ToBitmap
                 Clipboard.SetDataObject(face, True)
                 MyButton.PasteFace()
                 face.Dispose()
-                cms.Dispose()
+                buttonIcon.Dispose()
             End If
 
 
@@ -145,7 +145,7 @@ Public NotInheritable Class ThisAddIn
     ''' Returns Nothing if the icon cannot be loaded, after showing a message box.
     ''' </summary>
     Public Function GetButtonImageIcon() As Icon
-        Dim cms As Icon = Nothing
+        Dim buttonIcon As Icon = Nothing
         Try
             Dim fi As FileInfo
             ' because it can change while running in onload
@@ -154,13 +154,13 @@ Public NotInheritable Class ThisAddIn
             execCodeBase = Replace(execCodeBase, "/", "\")
             fi = New FileInfo(execCodeBase)
 
-            cms = Icon.ExtractAssociatedIcon(fi.DirectoryName + "\Resources\EVM.ico")
+            buttonIcon = Icon.ExtractAssociatedIcon(fi.DirectoryName + "\Resources\EVM.ico")
         Catch ex As AccessViolationException
             ' nothing to do
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
         End Try
-        Return cms
+        Return buttonIcon
     End Function
     '///////////////////////////////////////////////////////////////////////////////////
     Private Sub MyButton_Click(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles MyButton.Click
