@@ -181,12 +181,9 @@ Public NotInheritable Class ThisAddIn
         If Me.is30DayComplete.Checked = False Then 'Not a member and database set up not complete
             Try
                 Dim dlg As StyleSelection = New StyleSelection
-                Dim myFSO As Object = ""
 
                 ' Run Style Settings Screen
                 If dlg.ShowDialog() = DialogResult.OK Then
-
-                    myFSO = ""
 
                 Else
                     'Dialog was canceled
